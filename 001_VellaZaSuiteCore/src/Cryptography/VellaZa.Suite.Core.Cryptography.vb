@@ -232,7 +232,7 @@ Namespace Cryptography
                 Dim result As New Text.StringBuilder()
                 Dim b As Byte
                 For Each b In ahash
-                    result.Append(String.Format("{0:X1}", b))
+                    result.Append(String.Format("{0:X2}", b))
                 Next
                 Return result.ToString().ToUpper
 
@@ -270,7 +270,7 @@ Namespace Cryptography
                 Dim result As New System.Text.StringBuilder()
                 Dim b As Byte
                 For Each b In hash
-                    result.Append(String.Format("{0:X1}", b))
+                    result.Append(String.Format("{0:X2}", b))
                 Next
                 Return result.ToString().ToUpper
 
