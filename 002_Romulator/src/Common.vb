@@ -63,7 +63,7 @@ Namespace Common
 
         Friend Shared Sub Add(ByVal type As LogType, ByVal text As String)
             Gui.OnMainThread(Sub()
-                                 Dim item As New ListViewItem(DateTime.Now.ToString("HH:mm:ss"), CInt(type))
+                                 Dim item As New ListViewItem(DateTime.Now.ToString("HH:mm"), CInt(type))
                                  item.SubItems.Add(text)
                                  Forms.Main.lvwLog.Items.Add(item).EnsureVisible()
                              End Sub)

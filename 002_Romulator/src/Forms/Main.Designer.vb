@@ -180,6 +180,7 @@ Partial Class Main
         'cmdStart
         '
         Me.cmdStart.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdStart.Enabled = False
         Me.cmdStart.Location = New System.Drawing.Point(615, 209)
         Me.cmdStart.Name = "cmdStart"
         Me.cmdStart.Size = New System.Drawing.Size(89, 25)
