@@ -38,10 +38,11 @@ Namespace Suite.Controls.Forms
             Me.grpInformation.Bounds = New Rectangle(12, 64, 420, 72)
             Me.grpInformation.Visible = False
 
-            Dim links As LinkLabel() = {Me.lnkProductWebsite, Me.lnkProductSupport, Me.lnkProductForum, Me.lnkPublisherWebsite}
+            Dim links As LinkLabel() = {Me.lnkProductSupport, Me.lnkProductWebsite, Me.lnkProductForum, Me.lnkPublisherWebsite}
             For i As Integer = 0 To links.Length - 1
-                links(i).Location = New Point(35 + (i \ 2) * 205, 200 + (i Mod 2) * 20)
+                links(i).Location = New Point(35, 195 + i * 16)
                 links(i).AutoSize = True
+                links(i).UseMnemonic = False
                 AddHandler links(i).LinkClicked, AddressOf Link_LinkClicked
             Next
 

@@ -35,10 +35,11 @@ Namespace Suite.FileSystem
     Public Class General
 
         ' Summary:
-        ' Opens the address with the desktop's default opener; False when none could be started.
+        ' Opens the address with the desktop's default opener, xdg-open; False when it could not
+        ' be started.
         Public Shared Function LaunchBrowser(ByVal url As String) As Boolean
             Try
-                Process.Start(url)
+                Process.Start(New ProcessStartInfo("xdg-open", """" & url & """") With {.UseShellExecute = False})
                 Return True
             Catch ex As Exception
                 Return False
