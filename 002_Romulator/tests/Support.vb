@@ -71,6 +71,17 @@ Public MustInherit Class RomulatorTest
         WaitFor(Function() Main.cmdStart.Text = "Start")
     End Sub
 
+    ''' <summary>
+    ''' Clicks or double-clicks a control that has no PerformClick, as the mouse does.
+    ''' </summary>
+    Protected Shared Sub OnClick(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    Protected Shared Sub OnDoubleClick(ByVal target As Control)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
+    End Sub
+
     Protected Shared Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim deadline As DateTime = DateTime.Now.AddSeconds(60)
         While Not condition()

@@ -95,6 +95,30 @@ Public Class WindowTests
     End Sub
 
     <Fact>
+    Public Sub Settings_DoubleClickInsertsACodeAndChangePreviewsEveryRom()
+        WriteCatalogue(Foo, Bar)
+        Settings.Main.Naming.NamingMask = " - %ext%"
+        OpenMain()
+
+        InDialog(Of Romulator.Forms.Settings)(Sub() Main.mnuTools_Settings.PerformClick(),
+            Sub(dialog)
+                dialog.tabMain.SelectedTab = dialog.pagNaming
+                dialog.txtNaming_NamingMask.SelectionStart = 0
+                dialog.lvwNaming_Codes.Items(1).Selected = True
+                OnDoubleClick(dialog.lvwNaming_Codes)
+                Assert.Equal("%name% - %ext%", dialog.txtNaming_NamingMask.Text)
+
+                Dim previews As New HashSet(Of String)
+                For press As Integer = 1 To 50
+                    dialog.cmdNaming_NamingMaskPreviewRomChange.PerformClick()
+                    previews.Add(dialog.labNaming_NamingMaskPreview.Text)
+                Next
+                Assert.Equal({"Bar Game - gba", "Foo - nds"}, previews.OrderBy(Function(preview) preview).ToArray())
+                dialog.graBottom.Button1.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Settings_UncheckedRelocationSavesNone()
         Settings.Main.Folders.CopyMode = CopyMode.Copy
         OpenMain()
@@ -163,7 +187,7 @@ Public Class WindowTests
                 Assert.Contains("22nd July, 2008.", texts)
                 Assert.Contains("http://software.publisher.example/?id=romulator&view=support", texts)
                 Assert.Contains("http://www.publisher.example", texts)
-                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog.labDonate, {EventArgs.Empty})
+                OnClick(dialog.labDonate)
                 WaitFor(Function() IO.File.Exists(opened))
                 dialog.CancelButton.PerformClick()
             End Sub)

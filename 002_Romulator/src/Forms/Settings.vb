@@ -24,7 +24,7 @@ Friend Class Settings
         Me.cboArchiving_Compression.Items.AddRange(New String() {"Store", "Fast", "Normal", "Maximum", "Ultra"})
 
         'Initialize Renaming Tab Preview Stuff
-        If Core.Database.RomsList.Count > 0 Then NamingMaskRomIndex = Rnd.Next(0, Core.Database.RomsList.Count - 1) Else Me.labNaming_NamingMaskPreview.Text = "ROMs Database does not appear to be available." : Me.cmdNaming_NamingMaskPreviewRomChange.Enabled = False
+        If Core.Database.RomsList.Count > 0 Then NamingMaskRomIndex = Rnd.Next(0, Core.Database.RomsList.Count) Else Me.labNaming_NamingMaskPreview.Text = "ROMs Database does not appear to be available." : Me.cmdNaming_NamingMaskPreviewRomChange.Enabled = False
 
         'Display various program settings
         Me.DisplayRegionFlags()
@@ -67,7 +67,7 @@ Friend Class Settings
     End Sub
 
     Private Sub cmdNaming_NamingMaskPreviewRomChange_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdNaming_NamingMaskPreviewRomChange.Click
-        Me.NamingMaskRomIndex = Rnd.Next(0, Core.Database.RomsList.Count - 1)
+        Me.NamingMaskRomIndex = Rnd.Next(0, Core.Database.RomsList.Count)
         ' The handler ignores its arguments, so calling it directly just redraws the preview for
         ' the new ROM.
         Me.txtNaming_NamingMask_TextChanged(Nothing, Nothing)
