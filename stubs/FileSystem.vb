@@ -2,6 +2,21 @@
 ' only the members Romulator calls, doing the work with System.IO and 7-Zip's command line.
 Namespace Suite.FileSystem
 
+    Friend Module Attempt
+
+        ' Summary:
+        ' Runs the action; False when it throws.
+        Function Succeeds(ByVal action As Action) As Boolean
+            Try
+                action()
+                Return True
+            Catch ex As Exception
+                Return False
+            End Try
+        End Function
+
+    End Module
+
     Public Class Path
 
         Public Shared Function Exists(ByVal folder As String) As Boolean
@@ -12,13 +27,10 @@ Namespace Suite.FileSystem
         ' True when a file can be written in the folder; appName names the probe file.
         Public Shared Function IsWritable(ByVal folder As String, ByVal appName As String) As Boolean
             Dim probe As String = IO.Path.Combine(folder, appName & "." & Guid.NewGuid().ToString("N") & ".tmp")
-            Try
-                IO.File.WriteAllText(probe, "")
-                IO.File.Delete(probe)
-                Return True
-            Catch ex As Exception
-                Return False
-            End Try
+            Return Succeeds(Sub()
+                                IO.File.WriteAllText(probe, "")
+                                IO.File.Delete(probe)
+                            End Sub)
         End Function
 
         ' Summary:
@@ -38,12 +50,7 @@ Namespace Suite.FileSystem
         ' Opens the address with the desktop's default opener, xdg-open; False when it could not
         ' be started.
         Public Shared Function LaunchBrowser(ByVal url As String) As Boolean
-            Try
-                Process.Start(New ProcessStartInfo("xdg-open", """" & url & """") With {.UseShellExecute = False})
-                Return True
-            Catch ex As Exception
-                Return False
-            End Try
+            Return Succeeds(Sub() Process.Start(New ProcessStartInfo("xdg-open", """" & url & """") With {.UseShellExecute = False}))
         End Function
 
     End Class
@@ -63,35 +70,22 @@ Namespace Suite.FileSystem.File
         End Function
 
         Public Shared Function Delete(ByVal fileName As String) As Boolean
-            Try
-                IO.File.Delete(fileName)
-                Return True
-            Catch ex As Exception
-                Return False
-            End Try
+            Return Succeeds(Sub() IO.File.Delete(fileName))
         End Function
 
         ' Summary:
         ' Copies the file, replacing one already at the destination; False on failure.
         Public Shared Function Copy(ByVal source As String, ByVal destination As String) As Boolean
-            Try
-                IO.File.Copy(source, destination, True)
-                Return True
-            Catch ex As Exception
-                Return False
-            End Try
+            Return Succeeds(Sub() IO.File.Copy(source, destination, True))
         End Function
 
         ' Summary:
         ' Moves the file, replacing one already at the destination; False on failure.
         Public Shared Function Move(ByVal source As String, ByVal destination As String) As Boolean
-            Try
-                If IO.File.Exists(destination) Then IO.File.Delete(destination)
-                IO.File.Move(source, destination)
-                Return True
-            Catch ex As Exception
-                Return False
-            End Try
+            Return Succeeds(Sub()
+                                If IO.File.Exists(destination) Then IO.File.Delete(destination)
+                                IO.File.Move(source, destination)
+                            End Sub)
         End Function
 
     End Class

@@ -182,29 +182,6 @@ Friend Class LocalSite
         End Get
     End Property
 
-    ''' <summary>
-    ''' Opens a dialog with open and, once it shows, hands it to use, which closes it.
-    ''' </summary>
-    Protected Shared Sub InDialog(Of T As Form)(ByVal open As Action, ByVal use As Action(Of T))
-        Dim failure As Exception = Nothing
-        Using opener As New Timer() With {.Interval = 50}
-            AddHandler opener.Tick, Sub()
-                                        Dim dialog As T = Application.OpenForms.OfType(Of T).FirstOrDefault()
-                                        If dialog Is Nothing OrElse Not dialog.Visible Then Return
-                                        opener.Stop()
-                                        Try
-                                            use(dialog)
-                                        Catch ex As Exception
-                                            failure = ex
-                                        End Try
-                                        If dialog.Visible Then dialog.Close()
-                                    End Sub
-            opener.Start()
-            open()
-        End Using
-        If failure IsNot Nothing Then Throw New Exception("In the dialog: " & failure.Message, failure)
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
         listener.Stop()
     End Sub
