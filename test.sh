@@ -4,7 +4,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 if ! command -v mono >/dev/null || ! command -v xvfb-run >/dev/null || ! command -v 7z >/dev/null; then
   apt-get update
-  DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete xvfb p7zip-full
+  DEBIAN_FRONTEND=noninteractive apt-get install -y mono-complete xvfb xauth p7zip-full
 fi
 dotnet build Romulator.slnx
 runner="$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
