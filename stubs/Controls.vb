@@ -20,8 +20,6 @@ Namespace Suite.Controls
         Public ReadOnly Button1 As New Button()
         Public ReadOnly Button2 As New Button()
 
-        Private _image As Image
-
         Public Property LeftColor As Color = SystemColors.ControlLightLight
         Public Property MiddleColor As Color = SystemColors.AppWorkspace
         Public Property RightColor As Color = SystemColors.Control
@@ -34,6 +32,7 @@ Namespace Suite.Controls
         Public Property DisplayBottomBorder As Boolean
         Public Property HighlightAlpha As Integer
         Public Property HighlightBottom As Integer
+        Public Property Image As Image
         Public Property ImageOffsetX As Integer
         Public Property ImageOffsetY As Integer
         Public Property Title As String = ""
@@ -57,22 +56,11 @@ Namespace Suite.Controls
             For Each b As Button In New Button() {Me.Button1, Me.Button2}
                 b.Visible = False
                 b.Size = New Size(75, 23)
-                b.Anchor = AnchorStyles.Top Or AnchorStyles.Right
                 b.UseVisualStyleBackColor = True
                 Me.Controls.Add(b)
             Next
             AddHandler Me.Button2.Click, Sub(sender, e) RaiseEvent Button2Clicked(Me, e)
         End Sub
-
-        Public Property Image As Image
-            Get
-                Return Me._image
-            End Get
-            Set(ByVal value As Image)
-                Me._image = value
-                Me.Invalidate()
-            End Set
-        End Property
 
         Public Property Button1Text As String
             Get
@@ -136,7 +124,7 @@ Namespace Suite.Controls
                 DrawBorder(g, Me.Height - 2, Me.BorderHighlight, Me.BorderLowlight)
             End If
 
-            If Me._image IsNot Nothing Then g.DrawImage(Me._image, Me.ImageOffsetX, Me.ImageOffsetY, Me._image.Width, Me._image.Height)
+            If Me.Image IsNot Nothing Then g.DrawImage(Me.Image, Me.ImageOffsetX, Me.ImageOffsetY, Me.Image.Width, Me.Image.Height)
 
             ' The body starts below the title, moved by the body offsets.
             Dim titleHeight As Integer = CInt(g.MeasureString(If(Me.Title.Length > 0, Me.Title, " "), Me.TitleFont).Height)
