@@ -19,7 +19,7 @@ Module Program
         Console.WriteLine("SHA-1:     " & Hashing.Sha1Hash(args(0)))
         Console.WriteLine("Base64:    " & Coding.Base64Encode(args(1)))
         Console.WriteLine("Encrypted: " & encrypted)
-        Console.WriteLine("Decrypted: " & Coding.DecryptString(encrypted, key, iv))
+        Console.WriteLine("Decrypted: " & If(encrypted = "", "", Coding.DecryptString(encrypted, key, iv)))
         Console.WriteLine("Today:     " & Convert.DateTime.ReadableDateFormatUK(Date.Today))
     End Sub
 
