@@ -7,9 +7,11 @@ Public Class CodingTests
     Private Shared ReadOnly IV As Byte() = Text.Encoding.ASCII.GetBytes("FEDCBA9876543210")
 
     <Fact>
-    Public Sub Base64_RoundTripsAsciiText()
+    Public Sub Base64_RoundTripsText()
         Assert.Equal("YWJj", Coding.Base64Encode("abc"))
         Assert.Equal("abc", Coding.Base64Decode("YWJj"))
+        Assert.Equal("w6k=", Coding.Base64Encode("é"))
+        Assert.Equal("é", Coding.Base64Decode("w6k="))
         Assert.Equal("not base64!", Coding.Base64Decode("not base64!"))
         Assert.Null(Coding.Base64Encode(Nothing))
         Assert.Equal("", Coding.Base64Decode(""))
@@ -72,7 +74,23 @@ Public Class HashingTests
             Assert.ThrowsAny(Of Exception)(Function() crc.CRC(stream, 5, 5))
         End Using
         Assert.Null(crc.CRC(path & ".missing"))
+        Assert.ThrowsAny(Of IO.IOException)(Function() crc.CRC(New FailingStream()))
     End Sub
+
+    ''' <summary>
+    ''' Nine bytes long, but every read fails, as a file on a lost drive does.
+    ''' </summary>
+    Private Class FailingStream
+        Inherits IO.MemoryStream
+
+        Public Sub New()
+            MyBase.New(New Byte(8) {})
+        End Sub
+
+        Public Overrides Function Read(ByVal buffer As Byte(), ByVal offset As Integer, ByVal count As Integer) As Integer
+            Throw New IO.IOException("The device is not ready.")
+        End Function
+    End Class
 
 End Class
 

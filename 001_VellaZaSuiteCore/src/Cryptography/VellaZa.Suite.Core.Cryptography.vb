@@ -26,10 +26,10 @@ Namespace Cryptography
 
             Dim encoded As String = ""
             If text.Length > 0 Then
-                ' ASCII turns every character above 127 into "?", so "é" encodes as "Pw==" and
-                ' will not decode back to "é". Any failure returns the input unchanged.
+                ' The text is taken as UTF-8, so "é" encodes as "w6k=" and decodes back to "é".
+                ' Any failure returns the input unchanged.
                 Try
-                    encoded = System.Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(text.ToCharArray()))
+                    encoded = System.Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(text.ToCharArray()))
                 Catch ex As Exception
                     encoded = text
                 End Try
@@ -58,8 +58,8 @@ Namespace Cryptography
                 ' failed decode from a successful one.
                 Try
                     Dim decode As Byte() = System.Convert.FromBase64String(text)
-                    ' The bytes are read as ASCII to mirror Base64Encode.
-                    decoded = System.Text.Encoding.ASCII.GetString(decode)
+                    ' The bytes are read as UTF-8 to mirror Base64Encode.
+                    decoded = System.Text.Encoding.UTF8.GetString(decode)
                 Catch ex As Exception
                     decoded = text
                 End Try
@@ -138,10 +138,10 @@ Namespace Cryptography
             End If
 
             Dim hash As String
+            Dim fs As FileStream = Nothing
             Try
 
                 'prepare the MD5 algorithm
-                Dim fs As FileStream
                 ' Any failure, such as a missing file or access denied, is caught below and yields
                 ' Nothing.
                 fs = New FileStream(fileName, FileMode.Open, FileAccess.Read)
@@ -155,6 +155,7 @@ Namespace Cryptography
                 hash = hashText.Replace("-", "").ToUpper()
             Catch ex As Exception
                 'Error reading the file
+                If fs IsNot Nothing Then fs.Close()
                 hash = Nothing
             End Try
 
@@ -218,10 +219,11 @@ Namespace Cryptography
                 Return ""
             End If
 
+            Dim fs As IO.FileStream = Nothing
             Try
                 ' FileShare.Read lets other readers keep the file open while it is hashed. The
                 ' buffer is 8192 bytes.
-                Dim fs As New IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, 8192)
+                fs = New IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, 8192)
                 Dim sha As New System.Security.Cryptography.SHA1CryptoServiceProvider()
                 sha.ComputeHash(fs)
                 fs.Close()
@@ -237,6 +239,7 @@ Namespace Cryptography
                 Return result.ToString().ToUpper
 
             Catch ex As Exception
+                If fs IsNot Nothing Then fs.Close()
                 Return Nothing
             End Try
         End Function
@@ -341,12 +344,14 @@ Namespace Cryptography
             '   fileName: the path of the file to be hashed
             Public Function CRC(fileName As String) As String
                 ' Errors opening or reading the file give Nothing.
+                Dim fs As System.IO.FileStream = Nothing
                 Try
-                    Dim fs As System.IO.FileStream = New System.IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
+                    fs = New System.IO.FileStream(fileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
                     Dim hash = Me.CRC(fs)
                     fs.Close()
                     Return hash
                 Catch ex As Exception
+                    If fs IsNot Nothing Then fs.Close()
                     Return Nothing
                 End Try
             End Function
@@ -395,11 +400,11 @@ Namespace Cryptography
                     Next
                 Catch ex As Exception
                     Console.WriteLine(ex.ToString())
+                    Throw
                 Finally
+                    'set the stream's position back to what it was before.
+                    st.Position = stseek
                 End Try
-
-                'set the stream's position back to what it was before.
-                st.Position = stseek
 
                 ' X8 always gives 8 digits, e.g. a result of &H1A2B becomes "00001A2B".
                 Return System.Convert.ToInt64(crc32Result Xor poly).ToString("X8").ToUpper()
