@@ -105,6 +105,27 @@ Public Class ScannerTests
         Assert.Contains("             ... archived. Original Size: 0MB, New Size: 0MB (0MB saved). Duration: 00:00:0", Log)
     End Sub
 
+    <Fact>
+    Public Sub Archiving_ARomOf2GBIsArchivedAndItsSizeLogged()
+        KnownRom()
+        Settings.Main.Archive.Enable = True
+        Settings.Main.Archive.Compression = 1
+        OpenMain()
+        Scan()
+        ' The renamed ROM grows to 2 GB and is handed on as a scan does; hashing it would take a minute.
+        Dim rom As String = IO.Path.Combine(Source, Renamed)
+        IO.File.Delete(IO.Path.Combine(Source, "0123 - Foo (Europe).zip"))
+        Using stream As IO.FileStream = IO.File.OpenWrite(rom)
+            stream.SetLength(2048L * 1024 * 1024)
+        End Using
+        Dim relocate As Reflection.MethodInfo = GetType(Romulator.Core.Scanner).GetMethod("Relocate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+
+        relocate.Invoke(Nothing, {New Romulator.Types.Rom With {.System = "NDS"}, rom, Renamed})
+        IO.File.Delete(rom)
+
+        Assert.Contains("             ... archived. Original Size: 2048MB, New Size: ", Log)
+    End Sub
+
     <Theory>
     <InlineData(False)>
     <InlineData(True)>

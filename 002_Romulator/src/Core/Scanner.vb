@@ -229,10 +229,10 @@ Namespace Core
 
         Friend Shared Sub CreateLists(ByVal path As String)
 
+            ListsSource = path
+
             If ListsSource.Length = 0 Then Exit Sub
             If path.Length = 0 Then Exit Sub
-
-            ListsSource = path
 
             StopScanning = False
             TotalPercentComplete = 0
@@ -254,7 +254,7 @@ Namespace Core
 
             Common.Logging.Add(Enumerations.LogType.Information, "Scanning for files ...")
 
-            Files = Path.RecurseDirectory(Common.Settings.Main.Folders.Source, Nothing, "*.*")
+            Files = Path.RecurseDirectory(ListsSource, Nothing, "*.*")
 
             Common.Logging.EditLastLine(Enumerations.LogType.Information, "Scanning for files ... found " & Files.Count.ToString("N0") & " files for processing.")
 
@@ -403,7 +403,7 @@ Namespace Core
         ''' </summary>
         Private Shared Function Relocate(ByVal rom As Romulator.Types.Rom, ByVal file As String, ByVal newFilename As String) As Boolean
 
-            Dim OriginalSize, NewSize As Int32
+            Dim OriginalSize, NewSize As Int64
 
             Dim Filename As String = IO.Path.Combine(IO.Path.GetDirectoryName(file), newFilename)
             Dim archiveFilename As String
@@ -457,7 +457,7 @@ Namespace Core
 
                     End If
 
-                    OriginalSize = CType(VellaZa.Suite.FileSystem.File.General.Filesize(Filename), Int32)
+                    OriginalSize = CType(VellaZa.Suite.FileSystem.File.General.Filesize(Filename), Int64)
 
                     ' Integer division truncates. 5,500,000 bytes gives 5371 KB and then 5 MB, and
                     ' anything under 1 MB logs as 0MB.
@@ -473,7 +473,7 @@ Namespace Core
 
                     If Archive.Compress Then
 
-                        NewSize = CType(VellaZa.Suite.FileSystem.File.General.Filesize(Archive.Filename), Int32)
+                        NewSize = CType(VellaZa.Suite.FileSystem.File.General.Filesize(Archive.Filename), Int64)
 
                         If NewSize > 0 Then NewSize = NewSize \ 1024 \ 1024
 
