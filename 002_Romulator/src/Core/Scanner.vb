@@ -125,9 +125,6 @@ Namespace Core
 
             Dim crc32 As String = ""
             Dim newName As String = ""
-            Dim extra As String = ""
-            Dim region As String = ""
-            Dim dumper As String = ""
 
             'work out how much we need to pad the progress file index
             For Each Chr As Char In Files.Count.ToString
@@ -457,7 +454,7 @@ Namespace Core
 
                     End If
 
-                    OriginalSize = CType(VellaZa.Suite.FileSystem.File.General.Filesize(Filename), Int64)
+                    OriginalSize = VellaZa.Suite.FileSystem.File.General.Filesize(Filename)
 
                     ' Integer division truncates. 5,500,000 bytes gives 5371 KB and then 5 MB, and
                     ' anything under 1 MB logs as 0MB.
@@ -473,7 +470,7 @@ Namespace Core
 
                     If Archive.Compress Then
 
-                        NewSize = CType(VellaZa.Suite.FileSystem.File.General.Filesize(Archive.Filename), Int64)
+                        NewSize = VellaZa.Suite.FileSystem.File.General.Filesize(Archive.Filename)
 
                         If NewSize > 0 Then NewSize = NewSize \ 1024 \ 1024
 
