@@ -45,7 +45,7 @@ Namespace Core
         ''' Holds one "0" per digit of the file count. With 250 files it is "000", so file 7 shows
         ''' as "007/250".
         ''' </summary>
-        Private Shared ProgressPadWidth As String = ""
+        Private Shared ProgressPadFormat As String = ""
 
 #End Region
 
@@ -60,7 +60,7 @@ Namespace Core
             StopScanning = False
             TotalPercentComplete = 0
             FileIndex = 0
-            ProgressPadWidth = ""
+            ProgressPadFormat = ""
 
             SourceWritable = Path.IsWritable(Common.Settings.Main.Folders.Source, "Romulator")
 
@@ -127,9 +127,9 @@ Namespace Core
             Dim newName As String = ""
 
             'work out how much we need to pad the progress file index
-            For Each Chr As Char In Files.Count.ToString
+            For Each digit As Char In Files.Count.ToString
                 ' With 1,234 files the count has four digits, so the pad becomes "0000".
-                ProgressPadWidth += "0"
+                ProgressPadFormat += "0"
             Next
 
             For Each _File As String In Files
@@ -137,7 +137,7 @@ Namespace Core
                 ' Archives are counted and skipped. They are never hashed or renamed.
                 If Not IsFileAnArchive(_File) Then
 
-                    Common.Gui.Status("[" & Format(FileIndex + 1, ProgressPadWidth) & "/" & Format(Files.Count, ProgressPadWidth) & ": " & Format(TotalPercentComplete, "00") & "%] CRCing: " & IO.Path.GetFileName(_File))
+                    Common.Gui.Status("[" & Format(FileIndex + 1, ProgressPadFormat) & "/" & Format(Files.Count, ProgressPadFormat) & ": " & Format(TotalPercentComplete, "00") & "%] CRCing: " & IO.Path.GetFileName(_File))
 
                     ' A file can vanish between listing and hashing. A missing file is skipped
                     ' without a log line but still counts towards progress.
@@ -234,7 +234,7 @@ Namespace Core
             StopScanning = False
             TotalPercentComplete = 0
             FileIndex = 0
-            ProgressPadWidth = ""
+            ProgressPadFormat = ""
 
             Common.Gui.ProgressTotal(0)
 
@@ -403,7 +403,7 @@ Namespace Core
             Dim OriginalSize, NewSize As Int64
 
             Dim Filename As String = IO.Path.Combine(IO.Path.GetDirectoryName(file), newFilename)
-            Dim archiveFilename As String
+            Dim destinationFilename As String
 
             ' If a file with the new name already exists, that file is treated as the renamed one
             ' and processing carries on with it.
@@ -439,11 +439,11 @@ Namespace Core
                 ' switches to the archive below.
                 If Not VellaZa.Suite.FileSystem.File.General.Exists(Archive.Filename) Then
 
-                    archiveFilename = IO.Path.Combine(Common.Settings.Main.Folders.Destination, IO.Path.GetFileName(Archive.Filename))
+                    destinationFilename = IO.Path.Combine(Common.Settings.Main.Folders.Destination, IO.Path.GetFileName(Archive.Filename))
 
                     ' The destination is checked before compressing, so no archive is built that
                     ' could not be relocated.
-                    If VellaZa.Suite.FileSystem.File.General.Exists(archiveFilename) Then
+                    If VellaZa.Suite.FileSystem.File.General.Exists(destinationFilename) Then
 
                         If Not Common.Settings.Main.Folders.OverwriteExisting Then
 
@@ -461,7 +461,7 @@ Namespace Core
                     If OriginalSize > 0 Then OriginalSize = OriginalSize \ 1024 \ 1024
 
                     Common.Logging.Add(Enumerations.LogType.Information, "             ... archiving " & OriginalSize.ToString("N0") & "MB ROM file.")
-                    Common.Gui.Status("[" & Format(FileIndex + 1, ProgressPadWidth) & "/" & Format(Files.Count, ProgressPadWidth) & ": " & Format(TotalPercentComplete, "00") & "%] Archiving: " & IO.Path.GetFileName(Archive.Filename))
+                    Common.Gui.Status("[" & Format(FileIndex + 1, ProgressPadFormat) & "/" & Format(Files.Count, ProgressPadFormat) & ": " & Format(TotalPercentComplete, "00") & "%] Archiving: " & IO.Path.GetFileName(Archive.Filename))
 
                     ' Items must be cleared because the shared Archive still holds the previous
                     ' file.
@@ -520,13 +520,13 @@ Namespace Core
 
                 ' Only the file name is kept, so every file lands directly in Destination whatever
                 ' subfolder it came from.
-                archiveFilename = IO.Path.Combine(Common.Settings.Main.Folders.Destination, IO.Path.GetFileName(Filename))
+                destinationFilename = IO.Path.Combine(Common.Settings.Main.Folders.Destination, IO.Path.GetFileName(Filename))
 
-                If VellaZa.Suite.FileSystem.File.General.Exists(archiveFilename) Then
+                If VellaZa.Suite.FileSystem.File.General.Exists(destinationFilename) Then
 
                     If Not Common.Settings.Main.Folders.OverwriteExisting Then
 
-                        Common.Logging.Add(Enumerations.LogType.Warning, IO.Path.GetFileName(archiveFilename) & " -> File already exists in destination.")
+                        Common.Logging.Add(Enumerations.LogType.Warning, IO.Path.GetFileName(destinationFilename) & " -> File already exists in destination.")
                         Return False
 
                     End If
@@ -537,11 +537,11 @@ Namespace Core
 
                     Case Enumerations.CopyMode.Copy
 
-                        Return VellaZa.Suite.FileSystem.File.General.Copy(Filename, archiveFilename)
+                        Return VellaZa.Suite.FileSystem.File.General.Copy(Filename, destinationFilename)
 
                     Case Enumerations.CopyMode.Move
 
-                        Return VellaZa.Suite.FileSystem.File.General.Move(Filename, archiveFilename)
+                        Return VellaZa.Suite.FileSystem.File.General.Move(Filename, destinationFilename)
 
                 End Select
 
