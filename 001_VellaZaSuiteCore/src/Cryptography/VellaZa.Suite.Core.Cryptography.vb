@@ -259,9 +259,8 @@ Namespace Cryptography
             If text.Length = 0 Then
                 Return ""
             End If
-            Dim ByteSourceText() As Byte = New Byte(text.Length) {}
             ' Hashed as UTF-8, unlike MD5HashString.
-            ByteSourceText = Encoding.UTF8.GetBytes(text)
+            Dim ByteSourceText() As Byte = Encoding.UTF8.GetBytes(text)
 
             Try
                 Dim sha1Obj As SHA1CryptoServiceProvider = New SHA1CryptoServiceProvider
@@ -335,7 +334,7 @@ Namespace Cryptography
             ''' <summary>
             ''' Used both as the starting register value and as the final XOR mask.
             ''' </summary>
-            Private Shared ReadOnly poly As ULong = &HFFFFFFFFL
+            Private Shared ReadOnly allOnes As ULong = &HFFFFFFFFL
 
             ' Summary: 
             ' Create CRC32 hash of a file
@@ -379,7 +378,7 @@ Namespace Cryptography
                 Dim endPosition As Long
 
                 ' Calculate our CRC
-                Dim crc32Result As ULong = poly
+                Dim crc32Result As ULong = allOnes
                 Dim stseek As Long = st.Position
                 endPosition = beginPosition + length
                 ' The requested range must lie inside the stream. Exceeding it throws before
@@ -407,7 +406,7 @@ Namespace Cryptography
                 End Try
 
                 ' X8 always gives 8 digits, e.g. a result of &H1A2B becomes "00001A2B".
-                Return System.Convert.ToInt64(crc32Result Xor poly).ToString("X8").ToUpper()
+                Return (crc32Result Xor allOnes).ToString("X8").ToUpper()
 
             End Function
 
@@ -430,7 +429,7 @@ Namespace Cryptography
             Public Function CRC(by() As Byte) As String
 
                 ' Calculate our CRC
-                Dim crc32Result As ULong = poly
+                Dim crc32Result As ULong = allOnes
                 Dim endPosition As Long = by.Length
 
                 ' Same step as the stream version, so equal bytes give equal results from either
@@ -439,7 +438,7 @@ Namespace Cryptography
                     crc32Result = (crc32Result >> 8) Xor crcLookup((crc32Result And &HFF) Xor by(i))
                 Next
 
-                Return System.Convert.ToInt64(crc32Result Xor poly).ToString("X8").ToUpper()
+                Return (crc32Result Xor allOnes).ToString("X8").ToUpper()
 
             End Function
         End Class
