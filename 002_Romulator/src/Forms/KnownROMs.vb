@@ -22,13 +22,13 @@ Partial Class KnownROMs
 
 
     ''' <summary>
-    ''' tableEntryName must match the Rom.System codes exactly, or that system lists no ROMs.
+    ''' systemCode must match the Rom.System codes exactly, or that system lists no ROMs.
     ''' </summary>
-    Private Sub AddSystem(ByVal name As String, ByVal tableEntryName As String)
+    Private Sub AddSystem(ByVal name As String, ByVal systemCode As String)
 
         Dim sys As New SystemEntry()
         sys.Name = name
-        sys.SystemCode = tableEntryName
+        sys.SystemCode = systemCode
         cboSystem.Items.Add(sys)
     End Sub
 

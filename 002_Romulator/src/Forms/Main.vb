@@ -33,7 +33,6 @@ Friend Class Main
         Me.txtSourceROMs.Text = Common.Settings.Main.Folders.Source
 
         Dim ArchiveStatus As String = "disabled"
-        Dim BottomLine As String = "."
 
         If Common.Settings.Main.Archive.Enable Then ArchiveStatus = "enabled."
 

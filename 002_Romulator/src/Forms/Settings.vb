@@ -178,8 +178,7 @@ Friend Class Settings
         End Select
 
         ' archive compression level
-        Dim compression As String = CType(Me.cboArchiving_Compression.SelectedItem, String)
-        Select Case compression
+        Select Case CType(Me.cboArchiving_Compression.SelectedItem, String)
             Case "Store"
                 Common.Settings.Main.Archive.Compression = 0
             Case "Fast"
