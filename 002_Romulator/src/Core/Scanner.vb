@@ -229,7 +229,6 @@ Namespace Core
             ListsSource = path
 
             If ListsSource.Length = 0 Then Exit Sub
-            If path.Length = 0 Then Exit Sub
 
             StopScanning = False
             TotalPercentComplete = 0
